@@ -1,0 +1,1 @@
+<%@ Page Inherits="stubs_signin" AutoEventWireup="false" %>
